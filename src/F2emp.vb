@@ -129,7 +129,7 @@ Public Class F2emp
 	End Sub
 	
 	Public Sub BtnAddClick(sender As Object, e As EventArgs)
-		If Functions.CheckLists = False Then
+		If Functions.CheckLists = True Then
 			MessageBox.Show("Error F2.82: You can Not Select the same day In multiple fields, example: Monday ""Must Work"" and ""Must have Off"" can not both be selected.", "Error")
 			Exit Sub
 		Else
