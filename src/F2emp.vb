@@ -270,10 +270,12 @@ Public Class F2emp
 		txtCity.Clear
 		txtState.Clear
 		txtZip.Clear
-		chklstMustWork.ClearSelected
-		chklstPreferWork.ClearSelected
-		ChkLstMustOff.ClearSelected
-		chklstPreferOff.ClearSelected
+		For Counter As Integer = 0 To 6
+			chklstMustWork.SetItemChecked(Counter, False)
+			chklstPreferWork.SetItemChecked(Counter, False)
+			ChkLstMustOff.SetItemChecked(Counter, False)
+			chklstPreferOff.SetItemChecked(Counter, False)
+		Next
 		' These values match the initial values set in the designer.
 		UDDaysAweek.Value = 3
 		UDPriority.Value = 5
