@@ -231,8 +231,8 @@ Public Class F2emp
 			EmpIndex  += 1
 			FillView()
 		ElseIf EmpIndex = ds.Tables(0).Rows.Count -1 Then
-			ClearView()
 			EmpIndex += 1
+			ClearView()
 		Else
 			MessageBox.Show("You're already at the last record.")
 		End If
