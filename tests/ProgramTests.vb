@@ -69,9 +69,12 @@ Public Class ProgramTests
         Return form.Controls(name).Text
     End Function
 
-    ' The codes of the four day lists, in the order Must Work, Prefers to Work, Must have off, Prefers Off.
+    ' The four day lists: Must Work, Prefers to Work, Must have off, Prefers Off.
+    Private Shared ReadOnly DayLists As String() = {"chklstMustWork", "chklstPreferWork", "ChkLstMustOff", "chklstPreferOff"}
+
+    ' The seven-digit codes of what the four day lists show.
     Private Shared Function Days(ByVal form As Form) As String()
-        Return {"chklstMustWork", "chklstPreferWork", "ChkLstMustOff", "chklstPreferOff"}.Select(
+        Return DayLists.Select(
             Function(list) String.Concat(Enumerable.Range(0, 7).Select(Function(i) If(DirectCast(form.Controls(list), CheckedListBox).GetItemChecked(i), "1", "0")))).ToArray
     End Function
 
@@ -171,7 +174,7 @@ Public Class ProgramTests
         f.Controls("txtFirst").Text = ""
         Assert.Equal({"Error F2.86: First and Last names must be entered at a minimum."}, Click(f, "btnAdd"))
         f.Controls("txtFirst").Text = "Ann"
-        For Each list In {"chklstMustWork", "chklstPreferWork", "ChkLstMustOff", "chklstPreferOff"}
+        For Each list In DayLists
             For day = 0 To 6
                 Tick(f, list, day, False)
             Next
