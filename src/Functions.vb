@@ -78,7 +78,7 @@ Public Module Functions
                 If blListOne(2) Xor blListOne(3) Then 'If one (not both) MustNOTwork or preferednotwork is checked
                     blMixedMust = True 'Then, regardless of the preferednotwork, or mustnotwork being checked, if one (not both) of them is missing it is mixed must
                 End If
-            ElseIf blListOne(0) And blListOne(1) <> blListOne(2) Xor blListOne(3) Then 'If Both mustwork and preferwork are checked, and MustOFF also OR PreferOff (but NOT both)
+            ElseIf blListOne(0) And blListOne(1) And (blListOne(2) Xor blListOne(3)) Then 'If Both mustwork and preferwork are checked, and MustOFF also OR PreferOff (but NOT both)
                 blMixedMust = True
             End If
             'Checks if neither are selected

@@ -184,6 +184,8 @@ Public Class ProgramTests
         Tick(f, "chklstMustWork", 1, True)
         Tick(f, "ChkLstMustOff", 1, True)
         Assert.Equal({f282}, Click(f, "btnAdd"))
+        Tick(f, "chklstPreferWork", 1, True)
+        Assert.Equal({f282}, Click(f, "btnAdd"))
         Assert.Equal(before.Rows.Cast(Of DataRow).Select(Function(r) r.ItemArray), Employees.Rows.Cast(Of DataRow).Select(Function(r) r.ItemArray))
     End Sub
 End Class
