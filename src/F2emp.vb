@@ -122,7 +122,7 @@ Public Class F2emp
 			rdBtnNo.Checked = True
 			rdBtnYes.Checked = False
 		End If
-		If ds.Tables(0).Rows(EmpIndex).Item(16) <> Nothing
+		If Not IsDBNull(ds.Tables(0).Rows(EmpIndex).Item(16))
 			DatePickBday.Value = ds.Tables(0).Rows(EmpIndex).Item(16)
 		End If
 		

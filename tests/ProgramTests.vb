@@ -115,6 +115,8 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub BrowsingMovesThroughTheRowsToABlankSlot()
+        ' Bob has no birth date.
+        Sql("UPDATE Employee SET Bday = NULL WHERE ID = ?", 2)
         Dim f = OpenEmployees()
         Assert.Equal({"You're already at the first record."}, Click(f, "btnLeft"))
         Click(f, "BtnRight")
