@@ -69,6 +69,8 @@ Public Class F2emp
 		da.InsertCommand.Parameters.Add("@Priority", OleDbType.Integer, 5,"Priority")
 		da.InsertCommand.Parameters.Add("@Charge", OleDbType.Boolean, 1,"Charge")
 		da.InsertCommand.Parameters.Add("@Bday", OleDbType.Date, 1,"Bday")
+		' The ID that the database gives a new row is read back into the row as it is inserted.
+		AddHandler da.RowUpdated, AddressOf DaRowUpdated
 		
 		da.DeleteCommand = New OleDbCommand("DELETE FROM Employee WHERE ID = @ID")
 		da.DeleteCommand.Connection = conn
@@ -82,6 +84,11 @@ Public Class F2emp
 		End If
 	End Sub
 	
+	Private Sub DaRowUpdated(sender As Object, e As OleDbRowUpdatedEventArgs)
+		If e.StatementType = StatementType.Insert Then
+			e.Row.Item("ID") = New OleDbCommand("SELECT @@IDENTITY", conn).ExecuteScalar
+		End If
+	End Sub
 
 	''' <summary>
 	''' Reads columns by position in the SELECT list, for example 9 to 12 are MustW, PreferW, MustO

@@ -154,6 +154,22 @@ Public Class ProgramTests
         Dim added = Employees.Rows(2)
         Assert.Equal({"3", "Cara", "Diaz", "", "0100000", "0000000", "0000000", "0000000", "3", "5"},
                      {"ID", "Firstname", "Lastname", "City", "MustW", "PreferW", "MustO", "PreferO", "Days", "Priority"}.Select(Function(c) added(c).ToString))
+
+        ' With the last employee removed before the form opens, the database numbers the next one 4
+        ' and the form's table 3: the added employee is then changed and removed under 4.
+        Forms.F2emp = Nothing
+        Sql("DELETE FROM Employee WHERE ID = ?", 3)
+        f = OpenEmployees()
+        Click(f, "btnLast")
+        f.Controls("txtFirst").Text = "Dan"
+        f.Controls("txtLast").Text = "Eng"
+        Tick(f, "chklstPreferOff", 0, True)
+        Assert.Equal({"Add"}, Click(f, "btnAdd"))
+        f.Controls("txtCity").Text = "Tulsa"
+        Assert.Empty(Click(f, "btnAdd"))
+        Assert.Equal({"4", "Tulsa", "1000000"}, {"ID", "City", "PreferO"}.Select(Function(c) Employees.Rows(2)(c).ToString))
+        Click(f, "btnRemoveEmp")
+        Assert.Equal({"Ann", "Bob"}, Employees.Rows.Cast(Of DataRow).Select(Function(r) r("Firstname")))
     End Sub
 
     <Fact>

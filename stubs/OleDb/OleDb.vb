@@ -14,11 +14,16 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
         Public Property ConnectionString As String
+        Private Sqlite As Mono.Data.Sqlite.SqliteConnection
 
         ' Only the Data Source is handed on; Jet's Provider, User Id and Password mean nothing to SQLite.
+        ' Every command of this connection runs on the same SQLite connection, which @@IDENTITY needs.
         Friend Function ToSqlite() As Mono.Data.Sqlite.SqliteConnection
-            Dim jet As New Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
-            Return New Mono.Data.Sqlite.SqliteConnection(New Common.DbConnectionStringBuilder From {{"Data Source", jet("Data Source")}}.ConnectionString)
+            If Sqlite Is Nothing Then
+                Dim jet As New Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
+                Sqlite = New Mono.Data.Sqlite.SqliteConnection(New Common.DbConnectionStringBuilder From {{"Data Source", jet("Data Source")}}.ConnectionString)
+            End If
+            Return Sqlite
         End Function
     End Class
 
@@ -36,14 +41,21 @@ Namespace Global.System.Data.OleDb
         Public ReadOnly Property Parameters As New OleDbParameterCollection
         Private ReadOnly Sql As String
 
-        Public Sub New(ByVal sql As String)
+        Public Sub New(ByVal sql As String, Optional ByVal connection As OleDbConnection = Nothing)
             Me.Sql = sql
+            Me.Connection = connection
         End Sub
 
+        ' Runs on the connection that the adapter has open while it updates.
+        Public Function ExecuteScalar() As Object
+            Return ToSqlite.ExecuteScalar
+        End Function
+
+        ' Jet's @@IDENTITY, the last number given on the connection, is SQLite's last_insert_rowid().
         ' Each @name placeholder becomes SQLite's nameless ?, which takes the parameter of the
         ' same position, as in Jet.
         Friend Function ToSqlite() As Mono.Data.Sqlite.SqliteCommand
-            Dim command As New Mono.Data.Sqlite.SqliteCommand(Text.RegularExpressions.Regex.Replace(Sql, "@\w+", "?"), Connection.ToSqlite)
+            Dim command As New Mono.Data.Sqlite.SqliteCommand(Text.RegularExpressions.Regex.Replace(Sql.Replace("@@IDENTITY", "last_insert_rowid()"), "@\w+", "?"), Connection.ToSqlite)
             command.Parameters.AddRange(Parameters.ToArray)
             Return command
         End Function
@@ -55,6 +67,7 @@ Namespace Global.System.Data.OleDb
         Public Property UpdateCommand As OleDbCommand
         Public Property DeleteCommand As OleDbCommand
         Public Property MissingSchemaAction As MissingSchemaAction = MissingSchemaAction.Add
+        Public Event RowUpdated(ByVal sender As Object, ByVal e As OleDbRowUpdatedEventArgs)
 
         Public Function Fill(ByVal dataSet As DataSet) As Integer
             Return Sqlite.Fill(dataSet)
@@ -65,9 +78,20 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Function Sqlite() As Mono.Data.Sqlite.SqliteDataAdapter
-            Return New Mono.Data.Sqlite.SqliteDataAdapter With {.SelectCommand = SelectCommand?.ToSqlite, .InsertCommand = InsertCommand?.ToSqlite,
+            Dim adapter As New Mono.Data.Sqlite.SqliteDataAdapter With {.SelectCommand = SelectCommand?.ToSqlite, .InsertCommand = InsertCommand?.ToSqlite,
                 .UpdateCommand = UpdateCommand?.ToSqlite, .DeleteCommand = DeleteCommand?.ToSqlite, .MissingSchemaAction = MissingSchemaAction}
+            AddHandler adapter.RowUpdated, Sub(sender, e) RaiseEvent RowUpdated(Me, New OleDbRowUpdatedEventArgs(e))
+            Return adapter
         End Function
+    End Class
+
+    ' The same row, statement and command as SQLite's event, seen through the OleDb type.
+    Public Class OleDbRowUpdatedEventArgs
+        Inherits Common.RowUpdatedEventArgs
+
+        Friend Sub New(ByVal e As Common.RowUpdatedEventArgs)
+            MyBase.New(e.Row, e.Command, e.StatementType, e.TableMapping)
+        End Sub
     End Class
 
 End Namespace
