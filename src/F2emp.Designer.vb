@@ -101,6 +101,7 @@ Partial Class F2emp
         'DatePickBday
         '
         Me.DatePickBday.CustomFormat = "d MMMM, yyyy"
+        Me.DatePickBday.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DatePickBday.Location = New System.Drawing.Point(12, 292)
         Me.DatePickBday.Name = "DatePickBday"
         Me.DatePickBday.Size = New System.Drawing.Size(200, 20)
