@@ -12,7 +12,7 @@ Public Class F2emp
 	Private da As New oledbdataadapter
 	dim conn as New oledbconnection
 	
-	Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+	Private Sub F2emp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		' Set ConnectionString property of the component.
 		conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & MainForm.Source & ";User Id=admin;Password=;"
 		
