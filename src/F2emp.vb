@@ -106,17 +106,17 @@ Public Class F2emp
 		txtState.Text = ds.Tables(0).Rows(EmpIndex).Item(7).ToString
 		txtZip.Text = ds.Tables(0).Rows(EmpIndex).Item(8).ToString
 		Dim Counter As Integer
-		Dim bool As Boolean
+		Dim blChecked As Boolean
 		' 0 to 6 matches the Sunday to Saturday item order of the four day lists.
 		For Counter = 0 To 6
-			bool = Functions.FromRegForm("MustWork", ds.Tables(0).Rows(EmpIndex).Item(9), Counter)
-			chklstMustWork.SetItemChecked(Counter, bool)
-			bool = Functions.FromRegForm("PreferWork", ds.Tables(0).Rows(EmpIndex).Item(10), Counter)
-			chklstPreferWork.SetItemChecked(Counter, bool)
-			bool = Functions.FromRegForm("MustOff", ds.Tables(0).Rows(EmpIndex).Item(11), Counter)
-			ChkLstMustOff.SetItemChecked(Counter, bool)
-			bool = Functions.FromRegForm("PreferOff", ds.Tables(0).Rows(EmpIndex).Item(12), Counter)
-			chklstPreferOff.SetItemChecked(Counter, bool)
+			blChecked = Functions.FromRegForm("MustWork", ds.Tables(0).Rows(EmpIndex).Item(9), Counter)
+			chklstMustWork.SetItemChecked(Counter, blChecked)
+			blChecked = Functions.FromRegForm("PreferWork", ds.Tables(0).Rows(EmpIndex).Item(10), Counter)
+			chklstPreferWork.SetItemChecked(Counter, blChecked)
+			blChecked = Functions.FromRegForm("MustOff", ds.Tables(0).Rows(EmpIndex).Item(11), Counter)
+			ChkLstMustOff.SetItemChecked(Counter, blChecked)
+			blChecked = Functions.FromRegForm("PreferOff", ds.Tables(0).Rows(EmpIndex).Item(12), Counter)
+			chklstPreferOff.SetItemChecked(Counter, blChecked)
 		Next
 		' NumericUpDown.Value is Decimal and throws if the value is outside Minimum to Maximum (0
 		' to 7 here, 0 to 10 for priority).
