@@ -4,20 +4,15 @@ Public Module Functions
     ''' into True and "0" into False. An unlisted What returns False.
     ''' </summary>
     Public Function FromRegForm(ByVal What As String, ByVal Register As String, ByVal Day As Integer) As Boolean 'If selecting list into the register
-        Dim strTemp As String 'To store everything
         Select Case What
             Case "MustWork"
-                strTemp = Register.Substring(Day, 1)
-                Return CBool(strTemp)
+                Return CBool(Register.Substring(Day, 1))
             Case "PreferWork"
-                strTemp = Register.Substring(Day, 1)
-                Return CBool(strTemp)
+                Return CBool(Register.Substring(Day, 1))
             Case "MustOff"
-                strTemp = Register.Substring(Day, 1)
-                Return CBool(strTemp)
+                Return CBool(Register.Substring(Day, 1))
             Case "PreferOff"
-                strTemp = Register.Substring(Day, 1)
-                Return CBool(strTemp)
+                Return CBool(Register.Substring(Day, 1))
         End Select
 
     End Function
