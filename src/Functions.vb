@@ -47,7 +47,7 @@ Public Module Functions
             End Select
             strJoin = strJoin + strValue
         Next
-        Return CStr(strJoin)
+        Return strJoin
     End Function
     'If the register is compromised then change it
     Public Function CheckLists() As Boolean
